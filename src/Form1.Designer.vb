@@ -362,6 +362,7 @@ Partial Class Form1
         Me.RichTextBox2.Size = New System.Drawing.Size(436, 323)
         Me.RichTextBox2.TabIndex = 9
         Me.RichTextBox2.Text = ""
+        Me.RichTextBox2.WordWrap = False
         '
         'RichTextBox1
         '
@@ -371,6 +372,7 @@ Partial Class Form1
         Me.RichTextBox1.Size = New System.Drawing.Size(65, 61)
         Me.RichTextBox1.TabIndex = 0
         Me.RichTextBox1.Text = ""
+        Me.RichTextBox1.WordWrap = False
         '
         'GroupBox4
         '

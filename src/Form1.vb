@@ -1002,7 +1002,7 @@ Public Class Form1
             For i = 1 To Len(TextBox7.Text)
                 j = InStrRev(TextBox7.Text, b)
             Next
-            tmp = Mid(TextBox7.Text, 1, j - 1)
+            tmp = Mid(TextBox7.Text.Replace("/", "\"), 1, j - 1)
             b = "\"
             For i = 1 To Len(tmp)
                 j = InStrRev(tmp, b)
