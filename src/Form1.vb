@@ -558,6 +558,7 @@ Public Class Form1
             ' the requested window style.
             Dim MyProcess As New System.Diagnostics.Process
             MyProcess.StartInfo.FileName = OpenFileDialog1.FileName
+            If Environment.OSVersion.Platform = PlatformID.Unix Then MyProcess.StartInfo = New ProcessStartInfo("xdg-open", """" + OpenFileDialog1.FileName + """")
             MyProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
             MyProcess.Start()
         End If
