@@ -90,13 +90,7 @@ Public Class OptionTests
             Assert.True(options.IsDisposed)
             Assert.Equal({"OFF", "ON", "10", "-10", "-62", "ON", "1.5"},
                          {Stored("UseSharpenTF"), Stored("UseCropTF"), Stored("UseCrop1"), Stored("UseCrop3"), Stored("UseCrop4"), Stored("UseLevelsTF"), Stored("UseLevels2")})
-            main.TextBox1.Text = "720"
-            main.TextBox2.Text = "480"
-            main.TextBox3.Text = "16"
-            main.TextBox4.Text = "9"
-            main.TextBox7.Text = "/media/clip.avi"
-            main.Button1.PerformClick()
-            Dim lines = main.RichTextBox2.Lines
+            Dim lines = Generate(main, "720", "480", "16", "9")
             Assert.Contains("Crop(10,62,-10,-62)", lines)
             Assert.Contains("Levels(0,1.5,255,0,255)", lines)
             Assert.DoesNotContain(lines, Function(l) l.StartsWith("Sharpen"))

@@ -29,6 +29,20 @@ Module Ui
         Return main
     End Function
 
+    ''' <summary>Fills the source boxes as a user would, clicks 生成AVS and returns the script's lines.</summary>
+    Function Generate(main As Form1, width As String, height As String, aspectX As String, aspectY As String, Optional source As String = "/media/clip.avi") As String()
+        For Each written In Directory.GetFiles(Folder, "*.avs")
+            File.Delete(written)
+        Next
+        main.TextBox1.Text = width
+        main.TextBox2.Text = height
+        main.TextBox3.Text = aspectX
+        main.TextBox4.Text = aspectY
+        main.TextBox7.Text = source
+        Answer(AddressOf main.Button1.PerformClick)
+        Return main.RichTextBox2.Text.Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
     ''' <summary>Lets the 500 ms start window pass, so that Timer1 is off.</summary>
     Sub Settle(main As Form1)
         Dim limit = Date.Now.AddSeconds(5)
