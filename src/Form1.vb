@@ -269,9 +269,7 @@ Public Class Form1
             RichTextBox1.AppendText("LoadPlugin(*" + dllpatch + "\Gradfun2db.DLL*)" + vbCrLf)
             RichTextBox1.AppendText("LoadPlugin(*" + dllpatch + "\UnDot.DLL*)" + vbCrLf)
             If ComboBox2.Text = "D2V Yes" Then '判断是否是d2v来源
-                ' "InputStreamFile" is written literally; on the D2V path the source path is not
-                ' inserted.
-                RichTextBox1.AppendText("Mpeg2Source(*InputStreamFile*)" + vbCrLf) '输入File位置
+                RichTextBox1.AppendText("Mpeg2Source(*" + TextBox7.Text + "*)" + vbCrLf) '输入File位置
                 If ComboBox3.Text = "NTSC 23.976" Then
                     RichTextBox1.AppendText("TeleCide(order=1,guide=1).DeCimate(mode=3)" + vbCrLf)
                 End If
@@ -421,9 +419,9 @@ Public Class Form1
                 End Using
             End Using
             RichTextBox2.LoadFile(Application.StartupPath + "\tmp1.bin", RichTextBoxStreamType.PlainText)
-            ' In VB "\\" is two literal backslashes, so any doubled backslash in a path collapses
-            ' to one.
-            RichTextBox2.Text = RichTextBox2.Text.Replace("\\", "\")
+            ' A doubled backslash collapses to one, except right after a quote, where it starts a
+            ' network path.
+            RichTextBox2.Text = System.Text.RegularExpressions.Regex.Replace(RichTextBox2.Text, "(?<!"")\\\\", "\")
             ' The temp files are removed before the script is written. The script goes to the
             ' program folder under the source's base name, replacing any file of that name.
             Kill(Application.StartupPath + "\tmp.bin")
@@ -560,7 +558,13 @@ Public Class Form1
             MyProcess.StartInfo.FileName = OpenFileDialog1.FileName
             If Environment.OSVersion.Platform = PlatformID.Unix Then MyProcess.StartInfo = New ProcessStartInfo("xdg-open", """" + OpenFileDialog1.FileName + """")
             MyProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-            MyProcess.Start()
+            Try
+                MyProcess.Start()
+            Catch ex As System.ComponentModel.Win32Exception
+                MsgBox(ex.Message)
+            Finally
+                MyProcess.Dispose()
+            End Try
         End If
     End Sub
     ''' <summary>
@@ -700,8 +704,8 @@ Public Class Form1
                     TextBox1.Text = uix
                     uiy = CInt("&H" + Mid(mpgreso, 4, 6))
                     TextBox2.Text = uiy
-                    ' Unlike the other branches, this one leaves the aspect fields as they were,
-                    ' so earlier values stay in effect.
+                    TextBox3.Text = "0"
+                    TextBox4.Text = "0"
                     TextBox9.Text = "MPG"
                     MsgBox("自动侦测到视频尺寸为：" + "(" + CStr(uix) + "x" + CStr(uiy) + ")")
                 End If

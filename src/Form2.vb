@@ -157,17 +157,17 @@ Public Class Form2
         ' Assigning a Date to a String formats it with the current culture's date and time
         ' pattern.
         localtimes = My.Computer.Clock.LocalTime
-        SpiltStr = ":"
+        SpiltStr = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.TimeSeparator
 
         Dim SpiltLoc As Integer
         For n As Integer = 1 To Len(localtimes)
             SpiltLoc = InStrRev(localtimes, SpiltStr)
 
         Next
-        ' SpiltLoc is the last colon, the one before the seconds. Four characters back is the last
-        ' digit of the hour, given two-digit minutes. For example, in "14:37:52" the last colon is
-        ' at 6 and Mid at 2 gives "4", so the colour is (128,255,255). Hours 4 and 14 share a
-        ' colour.
+        ' SpiltLoc is the last time separator, the one before the seconds. Four characters back is
+        ' the last digit of the hour, given two-digit minutes. For example, in "14:37:52" the last
+        ' colon is at 6 and Mid at 2 gives "4", so the colour is (128,255,255). Hours 4 and 14 share
+        ' a colour.
         timestr = Mid(localtimes, SpiltLoc - 4, 1)
 
         ' A character that is not a digit matches no branch and leaves the designer's

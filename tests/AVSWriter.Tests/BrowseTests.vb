@@ -38,7 +38,7 @@ Public Class BrowseTests
             ({"RMVB", "640", "480", "0"}, Sample("clip.rmvb", 300, 0, New Byte() {&H2E, &H52, &H4D, &H46}, 40, Ascii("VIDORV40"), 48, New Byte() {2, &H80, 1, &HE0})),
             ({"MP4AVC", "1280", "720", "0"}, Sample("clip.mp4", 600, 0, New Byte() {0, 0, 0, &H18}, 476, New Byte() {5, 0, 2, &HD0})),
             ({"PMP", "480", "272", "0"}, Sample("clip.pmp", 100, 0, Ascii("pmpm"), 16, BitConverter.GetBytes(480), 20, BitConverter.GetBytes(272))),
-            ({"MPG", "720", "480", "16"}, Sample("clip.mpg", 2100, 0, New Byte() {0, 0, 1, &HBA}, 2078, New Byte() {0, 0, 1, &HB3, &H2D, 1, &HE0})),
+            ({"MPG", "720", "480", "0"}, Sample("clip.mpg", 2100, 0, New Byte() {0, 0, 1, &HBA}, 2078, New Byte() {0, 0, 1, &HB3, &H2D, 1, &HE0})),
             ({"未知", "1", "2", "16"}, Sample("clip.wav", 100, 0, Ascii("RIFF"), 8, Ascii("WAVE"), 64, BitConverter.GetBytes(640))),
             ({"未知", "1", "2", "16"}, Sample("clip.txt", 100, 0, Ascii("text")))}
         Using main = Start()
@@ -55,10 +55,18 @@ Public Class BrowseTests
     End Sub
 
     <Fact>
-    Public Sub OnlyALowerCaseD2vPicksD2vYes()
+    Public Sub OnlyALowerCaseD2vPicksD2vYesAndAFileWithNoProgramIsTold()
+        Dim search = Environment.GetEnvironmentVariable("PATH")
         Using main = Start()
-            Answer(AddressOf main.Button4.PerformClick, Sample("clip.d2v", 10))
+            ' With only the media folder on the search path, no program can open the file.
+            Environment.SetEnvironmentVariable("PATH", Media)
+            Try
+                Answer(AddressOf main.Button4.PerformClick, Sample("clip.d2v", 10))
+            Finally
+                Environment.SetEnvironmentVariable("PATH", search)
+            End Try
             Assert.Equal("D2V Yes", main.ComboBox2.Text)
+            Assert.Equal(2, Shown.Count)
             Answer(AddressOf main.Button4.PerformClick, Sample("other.D2V", 10))
             Assert.Equal("D2V No", main.ComboBox2.Text)
         End Using

@@ -28,11 +28,11 @@ Public Class GenerateTests
     Public Sub SourceLineFollowsTheSourceTypeAndFrameRate()
         Using main = Start()
             main.ComboBox2.Text = "D2V Yes"
-            Assert.Equal({"Mpeg2Source(""InputStreamFile"")", "TeleCide(order=1,guide=1).DeCimate(mode=3)", "ConvertToYV12()"},
-                         Generate(main, "720", "480", "16", "9").Skip(6).Take(3))
+            Assert.Equal({"Mpeg2Source(""/media/clip.d2v"")", "TeleCide(order=1,guide=1).DeCimate(mode=3)", "ConvertToYV12()"},
+                         Generate(main, "720", "480", "16", "9", "/media/clip.d2v").Skip(6).Take(3))
             main.ComboBox3.Text = "PAL  29.97"
-            Assert.Equal({"Mpeg2Source(""InputStreamFile"")", "TomsMoComp(1,5,1)", "ConvertToYV12()"},
-                         Generate(main, "720", "480", "16", "9").Skip(6).Take(3))
+            Assert.Equal({"Mpeg2Source(""/media/clip.d2v"")", "TomsMoComp(1,5,1)", "ConvertToYV12()"},
+                         Generate(main, "720", "480", "16", "9", "/media/clip.d2v").Skip(6).Take(3))
             main.ComboBox2.Text = "D2V No"
             main.ComboBox4.Text = "25.000"
             Assert.Equal({"DirectShowSource(""/media/clip.avi"",25.000,convertFPS=True)", "ConvertToYV12()"},

@@ -121,6 +121,15 @@ Public Class OptionTests
                 Next
                 Assert.Equal({False, False}, {options.TextBox3.Enabled, options.TextBox4.Enabled})
             End Using
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fi-FI")
+            Try
+                main.Button5.PerformClick()
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+            End Try
+            Using options = Application.OpenForms.OfType(Of Form2)().Single()
+                Assert.Equal(colours(Date.Now.Hour Mod 10).ToArgb(), options.BackColor.ToArgb())
+            End Using
         End Using
     End Sub
 End Class
