@@ -164,10 +164,10 @@ Public Class Form2
             SpiltLoc = InStrRev(localtimes, SpiltStr)
 
         Next
-        ' SpiltLoc is the last time separator, the one before the seconds. Four characters back is
-        ' the last digit of the hour, given two-digit minutes. For example, in "14:37:52" the last
-        ' colon is at 6 and Mid at 2 gives "4", so the colour is (128,255,255). Hours 4 and 14 share
-        ' a colour.
+        ' SpiltLoc is the last time separator, the one before the seconds. Four characters back is the last
+        ' digit of the hour, given two-digit minutes. For example, in "14:37:52" the last colon is
+        ' at 6 and Mid at 2 gives "4", so the colour is (128,255,255). Hours 4 and 14 share a
+        ' colour.
         timestr = Mid(localtimes, SpiltLoc - 4, 1)
 
         ' A character that is not a digit matches no branch and leaves the designer's
