@@ -1,4 +1,4 @@
-''' <summary>J4: browsing for the source, and the header rules that MediaInfomation reads the size by.</summary>
+''' <summary>Browsing for the source, and the header rules that MediaInfomation reads the size by.</summary>
 Public Class BrowseTests
     Private Shared ReadOnly Media As String = Path.Combine(Path.GetTempPath(), "avswriter-media")
 

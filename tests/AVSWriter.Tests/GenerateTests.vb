@@ -1,4 +1,4 @@
-''' <summary>J6 generate and J7 save, and the rules that the script rests on.</summary>
+''' <summary>Generating and saving the script, and the rules that the script rests on.</summary>
 Public Class GenerateTests
     Private Shared ReadOnly Script As String = Path.Combine(Folder, "clip.avs")
 

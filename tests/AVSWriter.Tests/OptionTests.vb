@@ -1,4 +1,4 @@
-''' <summary>J2 output size, J3 source type, J5 subtitle and J8 advanced options.</summary>
+''' <summary>Output size, source type, subtitle and advanced options.</summary>
 Public Class OptionTests
     Private Shared Function Stored(key As String) As String
         Return File.ReadAllLines(Cfg).Single(Function(l) l.StartsWith(key & "=")).Substring(key.Length + 1)

@@ -1,4 +1,4 @@
-''' <summary>J1: the first run unpacks the plug-ins and writes the defaults; a later start restores them.</summary>
+''' <summary>The first run unpacks the plug-ins and writes the defaults; a later start restores them.</summary>
 Public Class StartTests
     <Fact>
     Public Sub FirstStartOfTheBuiltProgramUnpacksPluginsAndWritesDefaults()
