@@ -528,7 +528,7 @@ Public Class Form1
         End If
     End Sub
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Dim mergeaudioname As String
+        Dim extname As String
         OpenFileDialog1.Filter = "media File (*.*)|*.*"
         OpenFileDialog1.Title = "打开视频文件"
         OpenFileDialog1.FilterIndex = 1
@@ -545,13 +545,13 @@ Public Class Form1
             ' Takes the three characters after the last dot. The comparison is case-sensitive, so
             ' only a lower-case "d2v" selects D2V. With no dot in the path, j is 0 and the first
             ' three characters of the path are taken.
-            mergeaudioname = Mid(TextBox7.Text, j + 1, 3)
-            If mergeaudioname <> "d2v" Then
+            extname = Mid(TextBox7.Text, j + 1, 3)
+            If extname <> "d2v" Then
                 ComboBox2.Text = "D2V No"
             Else
                 ComboBox2.Text = "D2V Yes"
             End If
-            Call MediaInfomation()
+            Call MediaInformation()
             ' Starts the chosen file through the shell with its associated program. Hidden is only
             ' the requested window style.
             Dim MyProcess As New System.Diagnostics.Process
@@ -579,37 +579,37 @@ Public Class Form1
     ''' size fields are untouched. TextBox7 must name a readable file, or the FileStream constructor
     ''' throws.
     ''' </summary>
-    Sub MediaInfomation()
-        Dim avi1 As String = "2E-52-4D-46"
+    Sub MediaInformation()
+        Dim rmvb As String = "2E-52-4D-46"
         Dim mp4 As String = "00-00-00-18"
-        Dim avi2 As String = "52-49-46-46"
+        Dim avi As String = "52-49-46-46"
         Dim pmp As String = "70-6D-70-6D"
         Dim mpg As String = "00-00-01-BA"
         TextBox9.Text = "未知"
-        Using avicheck As New FileStream(TextBox7.Text, IO.FileMode.Open, FileAccess.Read)
-            Dim avi1check(3) As Byte
-            avicheck.Seek(0, IO.SeekOrigin.Begin)
-            avicheck.Read(avi1check, 0, avi1check.Length)
-            Dim avi1str As String
-            avi1str = BitConverter.ToString(avi1check)
+        Using mediafile As New FileStream(TextBox7.Text, IO.FileMode.Open, FileAccess.Read)
+            Dim header(3) As Byte
+            mediafile.Seek(0, IO.SeekOrigin.Begin)
+            mediafile.Read(header, 0, header.Length)
+            Dim headerstr As String
+            headerstr = BitConverter.ToString(header)
             Dim rmvbflag(2047) As Byte
             Dim rmvblen(3) As Byte
             Dim rmvbreso As String
             Dim a As Integer
             Dim uix As Integer
             Dim uiy As Integer
-            If avi1str = avi1 Then
-                avicheck.Seek(0, IO.SeekOrigin.Begin)
-                avicheck.Read(rmvbflag, 0, rmvbflag.Length)
+            If headerstr = rmvb Then
+                mediafile.Seek(0, IO.SeekOrigin.Begin)
+                mediafile.Read(rmvbflag, 0, rmvbflag.Length)
                 rmvbreso = BitConverter.ToString(rmvbflag)
                 rmvbreso = rmvbreso.Replace("-", "")
-                Dim str1 As String = "5649444F52563430" '标志位
+                Dim rmvbmarker As String = "5649444F52563430" '标志位
                 ' IndexOf on the hex text counts characters, two per byte, so halving gives the
                 ' byte offset. If the marker is absent, IndexOf gives -1 and CInt(-0.5) rounds to
                 ' 0, so the size is read from byte 8.
-                a = CInt(rmvbreso.IndexOf(str1) / 2)
-                avicheck.Seek(a + 8, IO.SeekOrigin.Begin)
-                avicheck.Read(rmvblen, 0, rmvblen.Length)
+                a = CInt(rmvbreso.IndexOf(rmvbmarker) / 2)
+                mediafile.Seek(a + 8, IO.SeekOrigin.Begin)
+                mediafile.Read(rmvblen, 0, rmvblen.Length)
                 rmvbreso = BitConverter.ToString(rmvblen)
                 rmvbreso = rmvbreso.Replace("-", "")
                 ' Two big-endian 16-bit values: bytes 02 80 01 E0 give "028001E0", which is 640 x
@@ -623,13 +623,13 @@ Public Class Form1
                 TextBox9.Text = "RMVB"
                 MsgBox("自动侦测到视频尺寸为：" + "(" + CStr(uix) + "x" + CStr(uiy) + ")")
             End If
-            If avi1str = mp4 Then
+            If headerstr = mp4 Then
                 Dim mp4flag(3) As Byte
                 Dim mp4reso As String
                 ' The size is read from a fixed offset with no marker check, using the same
                 ' big-endian layout as above.
-                avicheck.Seek(476, IO.SeekOrigin.Begin)
-                avicheck.Read(mp4flag, 0, mp4flag.Length)
+                mediafile.Seek(476, IO.SeekOrigin.Begin)
+                mediafile.Read(mp4flag, 0, mp4flag.Length)
                 mp4reso = BitConverter.ToString(mp4flag)
                 mp4reso = mp4reso.Replace("-", "")
                 uix = CInt("&H" + Mid(mp4reso, 1, 4))
@@ -641,11 +641,11 @@ Public Class Form1
                 TextBox9.Text = "MP4AVC"
                 MsgBox("自动侦测到视频尺寸为：" + "(" + CStr(uix) + "x" + CStr(uiy) + ")")
             End If
-            If avi1str = pmp Then
+            If headerstr = pmp Then
                 Dim pmpflag(8) As Byte
                 Dim pmpreso As String
-                avicheck.Seek(16, IO.SeekOrigin.Begin)
-                avicheck.Read(pmpflag, 0, pmpflag.Length)
+                mediafile.Seek(16, IO.SeekOrigin.Begin)
+                mediafile.Read(pmpflag, 0, pmpflag.Length)
                 pmpreso = BitConverter.ToString(pmpflag)
                 pmpreso = pmpreso.Replace("-", "")
                 ' Little-endian 32-bit values, so the hex pairs are reversed: bytes 80 02 00 00
@@ -659,25 +659,25 @@ Public Class Form1
                 TextBox9.Text = "PMP"
                 MsgBox("自动侦测到视频尺寸为：" + "(" + CStr(uix) + "x" + CStr(uiy) + ")")
             End If
-            If avi1str = avi2 Then
-                Dim avi2hexa(3) As Byte
-                Dim avi2hexastr As String
-                Dim avi2reso As String
-                avicheck.Seek(8, IO.SeekOrigin.Begin)
-                avicheck.Read(avi2hexa, 0, avi2hexa.Length)
-                avi2hexastr = BitConverter.ToString(avi2hexa)
+            If headerstr = avi Then
+                Dim avihexa(3) As Byte
+                Dim avihexastr As String
+                Dim avireso As String
+                mediafile.Seek(8, IO.SeekOrigin.Begin)
+                mediafile.Read(avihexa, 0, avihexa.Length)
+                avihexastr = BitConverter.ToString(avihexa)
                 ' Size is read only when bytes 8–11 also match; any other file with the same first
                 ' four bytes leaves the format "未知".
-                If avi2hexastr = "41-56-49-20" Then
-                    Dim avi2reflag(7) As Byte
+                If avihexastr = "41-56-49-20" Then
+                    Dim avireflag(7) As Byte
                     ' Width is at byte 64 and height at byte 68, both little-endian 32-bit.
-                    avicheck.Seek(64, IO.SeekOrigin.Begin)
-                    avicheck.Read(avi2reflag, 0, avi2reflag.Length)
-                    avi2reso = BitConverter.ToString(avi2reflag)
-                    avi2reso = avi2reso.Replace("-", "")
-                    uix = CInt("&H" + Mid(avi2reso, 7, 2) + Mid(avi2reso, 5, 2) + Mid(avi2reso, 3, 2) + Mid(avi2reso, 1, 2))
+                    mediafile.Seek(64, IO.SeekOrigin.Begin)
+                    mediafile.Read(avireflag, 0, avireflag.Length)
+                    avireso = BitConverter.ToString(avireflag)
+                    avireso = avireso.Replace("-", "")
+                    uix = CInt("&H" + Mid(avireso, 7, 2) + Mid(avireso, 5, 2) + Mid(avireso, 3, 2) + Mid(avireso, 1, 2))
                     TextBox1.Text = uix
-                    uiy = CInt("&H" + Mid(avi2reso, 15, 2) + Mid(avi2reso, 13, 2) + Mid(avi2reso, 11, 2) + Mid(avi2reso, 9, 2))
+                    uiy = CInt("&H" + Mid(avireso, 15, 2) + Mid(avireso, 13, 2) + Mid(avireso, 11, 2) + Mid(avireso, 9, 2))
                     TextBox2.Text = uiy
                     TextBox3.Text = "0"
                     TextBox4.Text = "0"
@@ -685,17 +685,17 @@ Public Class Form1
                     MsgBox("自动侦测到视频尺寸为：" + "(" + CStr(uix) + "x" + CStr(uiy) + ")")
                 End If
             End If
-            If avi1str = mpg Then
+            If headerstr = mpg Then
                 Dim mpgflag(3) As Byte
                 Dim mpgidflag(2) As Byte
                 Dim mpgid As String
                 Dim mpgreso As String
-                avicheck.Seek(2078, IO.SeekOrigin.Begin)
-                avicheck.Read(mpgflag, 0, mpgflag.Length)
+                mediafile.Seek(2078, IO.SeekOrigin.Begin)
+                mediafile.Read(mpgflag, 0, mpgflag.Length)
                 mpgid = BitConverter.ToString(mpgflag)
                 If mpgid = "00-00-01-B3" Then
-                    avicheck.Seek(2082, IO.SeekOrigin.Begin)
-                    avicheck.Read(mpgidflag, 0, mpgidflag.Length)
+                    mediafile.Seek(2082, IO.SeekOrigin.Begin)
+                    mediafile.Read(mpgidflag, 0, mpgidflag.Length)
                     mpgreso = BitConverter.ToString(mpgidflag)
                     mpgreso = mpgreso.Replace("-", "")
                     ' Three bytes hold two 12-bit values: bytes 2D 01 E0 give width &H2D0 = 720
@@ -710,7 +710,7 @@ Public Class Form1
                     MsgBox("自动侦测到视频尺寸为：" + "(" + CStr(uix) + "x" + CStr(uiy) + ")")
                 End If
             End If
-            avicheck.Close()
+            mediafile.Close()
         End Using
     End Sub
     ''' <summary>

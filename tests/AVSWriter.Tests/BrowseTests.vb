@@ -1,4 +1,4 @@
-''' <summary>Browsing for the source, and the header rules that MediaInfomation reads the size by.</summary>
+''' <summary>Browsing for the source, and the header rules that MediaInformation reads the size by.</summary>
 Public Class BrowseTests
     Private Shared ReadOnly Media As String = Path.Combine(Path.GetTempPath(), "avswriter-media")
 
@@ -47,7 +47,7 @@ Public Class BrowseTests
                 main.TextBox2.Text = "2"
                 main.TextBox3.Text = "16"
                 main.TextBox7.Text = item.Item2
-                Answer(AddressOf main.MediaInfomation)
+                Answer(AddressOf main.MediaInformation)
                 Assert.Equal(item.Item1, {main.TextBox9.Text, main.TextBox1.Text, main.TextBox2.Text, main.TextBox3.Text})
                 Assert.Equal(If(item.Item1(0) = "未知", 0, 1), Shown.Count)
             Next
