@@ -11,9 +11,6 @@ Public Class Form1
     '内部变量定义
     Dim temprs() As Byte
     Dim sfilesize As Integer
-    Dim strtexts As String
-    Dim str0 As String
-    Dim position As Integer
     '数据库变量定义
     Dim SourceType As String
     Dim SubType As String
@@ -49,9 +46,7 @@ Public Class Form1
     Dim Tw3 As String
     Dim Tw4 As String
     '路径变量定义 
-    Dim dllpatch As String
-    Dim mediapatch As String
-    Dim subpatch As String
+    Dim dllpath As String
     Dim avsname As String
     'ini检索变量定义
     Dim BKchrstr As String = LSet(BKchrstr, 256)
@@ -72,44 +67,44 @@ Public Class Form1
         ' is left alone, so a changed resource does not replace an installed copy.
         If Dir(Application.StartupPath + "\dll\Decomb.dll", Microsoft.VisualBasic.FileAttribute.Normal) = "" Then
             temprs = My.Resources.Decomb
-            Using reader As New IO.FileStream(Application.StartupPath + "\dll\Decomb.dll", IO.FileMode.OpenOrCreate)
-                reader.Write(temprs, 0, temprs.Length)
-                reader.Close()
+            Using writer As New IO.FileStream(Application.StartupPath + "\dll\Decomb.dll", IO.FileMode.OpenOrCreate)
+                writer.Write(temprs, 0, temprs.Length)
+                writer.Close()
             End Using
         End If
         If Dir(Application.StartupPath + "\dll\DGDecode.dll", Microsoft.VisualBasic.FileAttribute.Normal) = "" Then
             temprs = My.Resources.DGDecode
-            Using reader As New IO.FileStream(Application.StartupPath + "\dll\DGDecode.dll", IO.FileMode.OpenOrCreate)
-                reader.Write(temprs, 0, temprs.Length)
-                reader.Close()
+            Using writer As New IO.FileStream(Application.StartupPath + "\dll\DGDecode.dll", IO.FileMode.OpenOrCreate)
+                writer.Write(temprs, 0, temprs.Length)
+                writer.Close()
             End Using
         End If
         If Dir(Application.StartupPath + "\dll\TomsMoComp.dll", Microsoft.VisualBasic.FileAttribute.Normal) = "" Then
             temprs = My.Resources.TomsMoComp
-            Using reader As New IO.FileStream(Application.StartupPath + "\dll\TomsMoComp.dll", IO.FileMode.OpenOrCreate)
-                reader.Write(temprs, 0, temprs.Length)
-                reader.Close()
+            Using writer As New IO.FileStream(Application.StartupPath + "\dll\TomsMoComp.dll", IO.FileMode.OpenOrCreate)
+                writer.Write(temprs, 0, temprs.Length)
+                writer.Close()
             End Using
         End If
         If Dir(Application.StartupPath + "\dll\vsfilter.dll", Microsoft.VisualBasic.FileAttribute.Normal) = "" Then
             temprs = My.Resources.vsfilter
-            Using reader As New IO.FileStream(Application.StartupPath + "\dll\vsfilter.dll", IO.FileMode.OpenOrCreate)
-                reader.Write(temprs, 0, temprs.Length)
-                reader.Close()
+            Using writer As New IO.FileStream(Application.StartupPath + "\dll\vsfilter.dll", IO.FileMode.OpenOrCreate)
+                writer.Write(temprs, 0, temprs.Length)
+                writer.Close()
             End Using
         End If
         If Dir(Application.StartupPath + "\dll\gradfun2db.dll", Microsoft.VisualBasic.FileAttribute.Normal) = "" Then
             temprs = My.Resources.gradfun2db
-            Using reader As New IO.FileStream(Application.StartupPath + "\dll\gradfun2db.dll", IO.FileMode.OpenOrCreate)
-                reader.Write(temprs, 0, temprs.Length)
-                reader.Close()
+            Using writer As New IO.FileStream(Application.StartupPath + "\dll\gradfun2db.dll", IO.FileMode.OpenOrCreate)
+                writer.Write(temprs, 0, temprs.Length)
+                writer.Close()
             End Using
         End If
         If Dir(Application.StartupPath + "\dll\UnDot.dll", Microsoft.VisualBasic.FileAttribute.Normal) = "" Then
             temprs = My.Resources.UnDot
-            Using reader As New IO.FileStream(Application.StartupPath + "\dll\UnDot.dll", IO.FileMode.OpenOrCreate)
-                reader.Write(temprs, 0, temprs.Length)
-                reader.Close()
+            Using writer As New IO.FileStream(Application.StartupPath + "\dll\UnDot.dll", IO.FileMode.OpenOrCreate)
+                writer.Write(temprs, 0, temprs.Length)
+                writer.Close()
             End Using
         End If
         ' While the timer is on, ComboBox5's handler does not open the subtitle dialog, even
@@ -258,16 +253,16 @@ Public Class Form1
                 PLx = RSy * (ARx / ARy)
                 PLy = PLx / 1.777
             End If
-            dllpatch = Application.StartupPath + "\dll"
+            dllpath = Application.StartupPath + "\dll"
             ' Asterisks stand in for double quotes in every generated line. They are turned into
             ' quotes byte by byte after the text is saved, so a literal asterisk anywhere in the
             ' script would also become a quote.
-            RichTextBox1.AppendText("LoadPlugin(*" + dllpatch + "\VSFilter.DLL*)" + vbCrLf)
-            RichTextBox1.AppendText("LoadPlugin(*" + dllpatch + "\DGDecode.DLL*)" + vbCrLf)
-            RichTextBox1.AppendText("LoadPlugin(*" + dllpatch + "\DeComb.DLL*)" + vbCrLf)
-            RichTextBox1.AppendText("LoadPlugin(*" + dllpatch + "\TomsMoComp.DLL*)" + vbCrLf)
-            RichTextBox1.AppendText("LoadPlugin(*" + dllpatch + "\Gradfun2db.DLL*)" + vbCrLf)
-            RichTextBox1.AppendText("LoadPlugin(*" + dllpatch + "\UnDot.DLL*)" + vbCrLf)
+            RichTextBox1.AppendText("LoadPlugin(*" + dllpath + "\VSFilter.DLL*)" + vbCrLf)
+            RichTextBox1.AppendText("LoadPlugin(*" + dllpath + "\DGDecode.DLL*)" + vbCrLf)
+            RichTextBox1.AppendText("LoadPlugin(*" + dllpath + "\DeComb.DLL*)" + vbCrLf)
+            RichTextBox1.AppendText("LoadPlugin(*" + dllpath + "\TomsMoComp.DLL*)" + vbCrLf)
+            RichTextBox1.AppendText("LoadPlugin(*" + dllpath + "\Gradfun2db.DLL*)" + vbCrLf)
+            RichTextBox1.AppendText("LoadPlugin(*" + dllpath + "\UnDot.DLL*)" + vbCrLf)
             If ComboBox2.Text = "D2V Yes" Then '判断是否是d2v来源
                 RichTextBox1.AppendText("Mpeg2Source(*" + TextBox7.Text + "*)" + vbCrLf) '输入File位置
                 If ComboBox3.Text = "NTSC 23.976" Then
@@ -393,26 +388,22 @@ Public Class Form1
             End Using
             Using raws As New FileStream(Application.StartupPath + "\tmp.bin", FileMode.Open, FileAccess.Read)
                 Using raws1 As New FileStream(Application.StartupPath + "\tmp1.bin", FileMode.OpenOrCreate)
-                    Dim temprs(sfilesize - 1) As Byte
-                    Dim position As Integer
-                    Dim position0(0) As Byte
-                    Dim position1(0) As Byte
-                    Dim position2(0) As Byte
-                    position0(0) = &H2A
-                    position2(0) = &H22
-                    position = 1
+                    Dim asterisk(0) As Byte
+                    Dim onebyte(0) As Byte
+                    Dim quote(0) As Byte
+                    asterisk(0) = &H2A
+                    quote(0) = &H22
                     ' Index 0 is never examined, which is safe only because the script always
                     ' starts with "LoadPlugin". Any other byte equal to &H2A ('*') is overwritten
                     ' at the same offset in tmp1.bin with &H22 ('"'). This is how the asterisk
                     ' placeholders in the script lines become double quotes.
                     For idx As Integer = 1 To sfilesize - 1
-                        raws.Seek(position, IO.SeekOrigin.Begin)
-                        raws.Read(position1, 0, position1.Length)
-                        If position1(0) = position0(0) Then
+                        raws.Seek(idx, IO.SeekOrigin.Begin)
+                        raws.Read(onebyte, 0, onebyte.Length)
+                        If onebyte(0) = asterisk(0) Then
                             raws1.Seek(idx, IO.SeekOrigin.Begin)
-                            raws1.Write(position2, 0, position2.Length)
+                            raws1.Write(quote, 0, quote.Length)
                         End If
-                        position = position + 1
                     Next
                     raws.Close()
                     raws1.Close()
