@@ -18,7 +18,7 @@ Public Class Form2
     ''' <summary>
     ''' In VB.NET all three names are typed String, not only the last.
     ''' </summary>
-    Private localtimes, SpiltStr, timestr As String
+    Private localtimes, SplitStr, timestr As String
     ''' <summary>
     ''' BKchrstr is Nothing when this initializer runs, so LSet yields 256 spaces. That length is
     ''' the buffer size handed to the API, so a value read back holds at most 255 characters.
@@ -157,18 +157,18 @@ Public Class Form2
         ' Assigning a Date to a String formats it with the current culture's date and time
         ' pattern.
         localtimes = My.Computer.Clock.LocalTime
-        SpiltStr = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.TimeSeparator
+        SplitStr = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.TimeSeparator
 
-        Dim SpiltLoc As Integer
+        Dim SplitLoc As Integer
         For n As Integer = 1 To Len(localtimes)
-            SpiltLoc = InStrRev(localtimes, SpiltStr)
+            SplitLoc = InStrRev(localtimes, SplitStr)
 
         Next
-        ' SpiltLoc is the last time separator, the one before the seconds. Four characters back is the last
+        ' SplitLoc is the last time separator, the one before the seconds. Four characters back is the last
         ' digit of the hour, given two-digit minutes. For example, in "14:37:52" the last colon is
         ' at 6 and Mid at 2 gives "4", so the colour is (128,255,255). Hours 4 and 14 share a
         ' colour.
-        timestr = Mid(localtimes, SpiltLoc - 4, 1)
+        timestr = Mid(localtimes, SplitLoc - 4, 1)
 
         ' A character that is not a digit matches no branch and leaves the designer's
         ' SystemColors.Control.
